@@ -1,0 +1,33 @@
+Public Class myGroupBox
+    Inherits GroupBox
+
+    Private _borderColor As Color = Color.Black
+
+    Public Property BorderColor() As Color
+        Get
+            Return _borderColor
+        End Get
+        Set(ByVal value As Color)
+            _borderColor = value
+        End Set
+    End Property
+
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        Dim tSize As Size = TextRenderer.MeasureText(Me.Text, Me.Font)
+
+        Dim borderRect As Rectangle = e.ClipRectangle
+        ' Lowers the top edge by half the caption height (16 px text: down 8, height 8 less) so
+        ' the line crosses the caption's middle.
+        borderRect.Y = CInt(borderRect.Y + (tSize.Height / 2))
+        borderRect.Height = CInt(borderRect.Height - (tSize.Height / 2))
+        ControlPaint.DrawBorder(e.Graphics, borderRect, _borderColor, ButtonBorderStyle.Solid)
+
+        Dim textRect As Rectangle = e.ClipRectangle
+        textRect.X = textRect.X + 1
+        textRect.Width = tSize.Width
+        textRect.Height = tSize.Height
+        ' Blanks the border behind the caption; text must be drawn after this.
+        e.Graphics.FillRectangle(New SolidBrush(Me.BackColor), textRect)
+        e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), textRect)
+    End Sub
+End Class
