@@ -18,6 +18,8 @@ Module CustomFont
 
             ' If loading failed, the error was swallowed and the collection is empty, so this
             ' index throws.
+            ' libgdiplus cannot measure a private family (shared/MONO.md 3), so Mono gets it by name.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Return New Font(_pfc.Families(0).Name, Size, style)
             Return New Font(_pfc.Families(0), Size, style)
         End Get
     End Property

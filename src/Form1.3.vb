@@ -7,7 +7,7 @@ Imports System.Text.Encoding
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs)
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The system buttons are hidden, so minPicBx and exitPicBx are the only minimize and close
         ' controls.
         ControlBox = False 'set control box to false
@@ -112,7 +112,7 @@ Partial Public Class Form1
     ''' The window has no control box, so a left-button drag anywhere on the form moves it.
     ''' </summary>
     Private Sub Form1_MouseDown(ByVal sender As Object,
-    ByVal e As System.Windows.Forms.MouseEventArgs)
+    ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
             IsDraggingForm = True
             MousePos = e.Location
@@ -121,7 +121,7 @@ Partial Public Class Form1
 
 
     Private Sub Form1_MouseUp(ByVal sender As Object,
-    ByVal e As System.Windows.Forms.MouseEventArgs)
+    ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             IsDraggingForm = False
         End If
@@ -129,7 +129,7 @@ Partial Public Class Form1
 
 
     Private Sub Form1_MouseMove(ByVal sender As Object,
-    ByVal e As System.Windows.Forms.MouseEventArgs)
+    ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If IsDraggingForm Then
             Dim p As Point = Me.Location
             ' e.Location is relative to the form, and MousePos is the grab point. For example,

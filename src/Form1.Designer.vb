@@ -466,7 +466,7 @@ Partial Class Form1
         'ToolTip1
         '
         Me.ToolTip1.AutoPopDelay = 2000
-        Me.ToolTip1.BackColor = System.Drawing.Color.Transparent
+        ' Mono refuses a transparent ToolTip BackColor (shared/MONO.md 2), so the first tip keeps the default.
         Me.ToolTip1.InitialDelay = 200
         Me.ToolTip1.OwnerDraw = True
         Me.ToolTip1.ReshowDelay = 100

@@ -133,10 +133,10 @@ Partial Public Class Form1
     ''' </summary>
     Dim serialdatatotal As Object
     ''' <summary>
-    ''' Class-level Dim fields are Private and start at their defaults. Object types such as this
-    ''' builder, sw, dataArray and temperatureSeries are Nothing until created.
+    ''' Class-level Dim fields are Private and start at their defaults; this builder, sw, dataArray
+    ''' and temperatureSeries are created with the form.
     ''' </summary>
-    Dim builder As StringBuilder
+    Dim builder As New StringBuilder
     Dim linefeed As Boolean
     Dim startoftext As Boolean
     Dim endoftext As Boolean
@@ -144,18 +144,17 @@ Partial Public Class Form1
     Dim txrunning As Boolean
     Dim disconnect As Boolean
     Dim exitclicked As Boolean
-    Dim autosenddisabled As Boolean
+    Dim autosenddisabled As Boolean = True
     Dim charsend As Boolean
     Dim sndtextsize As Integer
     Dim lcarsfontinstalled As Boolean
     Dim rxlite As Boolean
     Dim txlite As Boolean
     ''' <summary>
-    ''' A Thread can be started only once, so each run needs a new Thread object. The field stays
-    ''' Nothing until one is assigned.
+    ''' A Thread can be started only once, so each run needs a new Thread object.
     ''' </summary>
-    Dim datasound As Thread
-    Dim sw As Diagnostics.Stopwatch
+    Dim datasound As New Thread(AddressOf playdatasound)
+    Dim sw As New Diagnostics.Stopwatch
 
     'ADC and temperature sensor variables
     Dim polltmrEnabled As Boolean
@@ -180,8 +179,8 @@ Partial Public Class Form1
     Dim lowertemp As Byte
     Dim samplewait As Integer
     Dim databyteCounter As Integer
-    Dim dataArray As Byte()
-    Dim temperatureSeries As Series
+    Dim dataArray(4) As Byte
+    Dim temperatureSeries As New Series
     Dim yvalue As Integer
     Dim minmaxswitch As Boolean
     ''' <summary>
