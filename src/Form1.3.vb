@@ -104,6 +104,8 @@ Partial Public Class Form1
         ' SerialPort defaults to ASCII, which turns bytes above 0x7F into '?'. Code page 1252 maps
         ' each byte to one character instead.
         SerialPort1.Encoding = GetEncoding(1252)
+        ' Mono never raises DataReceived (shared/MONO.md 5); under Mono the stand-in in stubs/ raises it.
+        SerialEvents.Watch(SerialPort1)
         TempChartLoad()
     End Sub
 

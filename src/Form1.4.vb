@@ -22,7 +22,8 @@ Partial Public Class Form1
                 SerialPort1.BaudRate = baudComboBx.Text
                 ' A threshold of 1 raises DataReceived for every byte, which is why replies can
                 ' arrive split across several events.
-                SerialPort1.ReceivedBytesThreshold = 1
+                ' Mono's setter throws NotImplementedException; there stubs/SerialEvents.vb raises at every byte.
+                If Type.GetType("Mono.Runtime") Is Nothing Then SerialPort1.ReceivedBytesThreshold = 1
                 SerialPort1.WriteBufferSize = 1024
                 SerialPort1.Handshake = Handshake.None
                 SerialPort1.StopBits = StopBits.One
@@ -48,7 +49,8 @@ Partial Public Class Form1
                 SerialPort1.Write(New Byte() {&HAA}, 0, 1)
                 SerialPort1.Write(New Byte() {&HA}, 0, 1)
                 SerialPort1.DiscardInBuffer()
-                SerialPort1.DiscardOutBuffer()
+                ' Mono's discard (tcflush) drops written bytes the line has not taken yet, the goodbye among them.
+                If Type.GetType("Mono.Runtime") Is Nothing Then SerialPort1.DiscardOutBuffer()
                 SerialPort1.Dispose()
                 SerialPort1.Close()
                 portComboBx.Items.Clear()
