@@ -66,6 +66,7 @@ Public Class LinkTests
     Public Sub ConnectTellsWhyItFailed()
         Using form As Form1 = OpenForm()
             Click(Find(Of Button)(form, "comstartBtn"))
+            Pump(500)
             Assert.Equal("Unable To Open Port", Typed(form).Text)
             Using link As New Link()
                 Connect(form, Link.Port)
