@@ -219,7 +219,11 @@ Partial Public Class Form1
         Dim transmitThread As New Thread(AddressOf write)
         transmitThread.IsBackground = True
         ' The textbox text is read here on the UI thread and handed to write as its Object
-        ' argument, so the worker never touches the control.
+        ' argument, so the worker never touches the control. As in auto send, a write still
+        ' running is waited for, so two messages do not go out interleaved.
+        While txrunning = True
+        End While
+        txrunning = True
         transmitThread.Start(sndTextbox.Text) 'pass data in textbox to write subroutine
     End Sub
 

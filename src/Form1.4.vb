@@ -81,12 +81,14 @@ Partial Public Class Form1
                 Return
             End If
         Catch
-            ' The message is shown only when not connected, so errors raised while disconnecting
-            ' leave the text box as it is.
+            ' Not connected means the port did not open; an error while disconnecting means the
+            ' port was lost, so portdisconnected closes it and resets the window.
             If commportRdobtn.Checked = False Then
                 sndTextbox.Text = ""
                 My.Computer.Audio.Play(My.Resources.Data, AudioPlayMode.WaitToComplete)
                 sndTextbox.Text = "Unable To Open Port"
+            Else
+                portdisconnected()
             End If
             Return
         End Try
@@ -109,6 +111,7 @@ Partial Public Class Form1
             My.Computer.Audio.Play(My.Resources.Data, AudioPlayMode.WaitToComplete)
             sndTextbox.Text = "Port Not Responding"
             Me.SerialPort1.Close()
+            avaiblecomportTmt.Start()
             Return
         End Try
 
@@ -235,8 +238,8 @@ Partial Public Class Form1
                     endoftext = True
                 End If
                 ' 187 is the same byte pollTmr_Tick sends as its request, so the board's reply
-                ' starts with it.
-                If chartext = 187 Then
+                ' starts with it. Only the first one starts a reply; a reading byte of 187 is data.
+                If chartext = 187 And DataRequestTrue = False Then
                     DataRequestTrue = True
                     temp = index
                 End If
@@ -406,8 +409,11 @@ Partial Public Class Form1
             Dim d As New SetportdisconnectTextCallback(AddressOf portdisconnected)
             Invoke(d)
         Else
+            SerialPort1.Close()
             portComboBx.Items.Clear()
             avaiblecomportTmt.Start()
+            pollTmr.Stop()
+            temperatureUpdateTmr.Stop()
             portComboBx.Visible = True
             portselLbl.Visible = False
             portselcolonLbl.Visible = False
@@ -519,9 +525,10 @@ Partial Public Class Form1
                 thread3 = New Thread(New System.Threading.ParameterizedThreadStart(AddressOf write))
                 thread3.IsBackground = True
                 ' Blocks the UI thread until the previous write finishes, so typed characters go
-                ' out in order.
+                ' out in order. txrunning is set here, before the thread runs, so the next key waits.
                 While txrunning = True
                 End While
+                txrunning = True
                 thread3.Start(tempstring)
             Else
                 sndtextsize = sndTextbox.Text.Length
@@ -588,6 +595,7 @@ Partial Public Class Form1
     Private Sub pollTmr_Tick(sender As Object, e As System.EventArgs) Handles pollTmr.Tick
         Dim tempdata As Single
         Dim fraction As Single
+        Dim magnitude As Integer
         ' polltmrEnabled lets at most one request be outstanding. It is cleared here and set again
         ' when a full reply arrives, when a text message ends, or when a clear button is pressed.
         If polltmrEnabled = True Then
@@ -621,17 +629,18 @@ Partial Public Class Form1
         adcvalueLbl.Text = adcValue
 
         ' A non-zero upper byte is read as a negative temperature: tempdata becomes the sign, and
-        ' uppertemp is replaced by its two's complement, for example 255 becomes 1.
+        ' the magnitude is the two's complement of lowertemp, for example 249 becomes 7 (-3.5 °C).
         If uppertemp > 0 Then
             tempdata = -1.0
-            uppertemp = (uppertemp Xor 255) + 1
+            magnitude = (lowertemp Xor 255) + 1
         Else
             tempdata = 1.0
+            magnitude = lowertemp
         End If
 
-        ' Bit 0 of lowertemp is the half degree and the upper bits are whole degrees, for example
-        ' lowertemp 51 gives 25 + 0.5 = 25.5 °C.
-        fraction = (lowertemp And 1)
+        ' Bit 0 of the magnitude is the half degree and the upper bits are whole degrees, for
+        ' example 51 gives 25 + 0.5 = 25.5 °C.
+        fraction = (magnitude And 1)
         If fraction > 0 Then
             fraction = 0.5
         Else
@@ -641,7 +650,7 @@ Partial Public Class Form1
         ' The first eight ticks only count up, so no temperature is shown until several replies
         ' have come in. After that samplewait stays at 8.
         If samplewait = 8 Then
-            tempValue = (Convert.ToString(Convert.ToSingle(lowertemp >> 1) + fraction) * tempdata)
+            tempValue = (Convert.ToString(Convert.ToSingle(magnitude >> 1) + fraction) * tempdata)
             If fraction = 0.5 Then
                 currenttemplbl.Text = tempValue & " °C"
             Else

@@ -15,19 +15,21 @@ Public Class myGroupBox
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         Dim tSize As Size = TextRenderer.MeasureText(Me.Text, Me.Font)
 
-        Dim borderRect As Rectangle = e.ClipRectangle
+        Dim borderRect As Rectangle = Me.ClientRectangle
         ' Lowers the top edge by half the caption height (16 px text: down 8, height 8 less) so
         ' the line crosses the caption's middle.
         borderRect.Y = CInt(borderRect.Y + (tSize.Height / 2))
         borderRect.Height = CInt(borderRect.Height - (tSize.Height / 2))
         ControlPaint.DrawBorder(e.Graphics, borderRect, _borderColor, ButtonBorderStyle.Solid)
 
-        Dim textRect As Rectangle = e.ClipRectangle
+        Dim textRect As Rectangle = Me.ClientRectangle
         textRect.X = textRect.X + 1
         textRect.Width = tSize.Width
         textRect.Height = tSize.Height
         ' Blanks the border behind the caption; text must be drawn after this.
-        e.Graphics.FillRectangle(New SolidBrush(Me.BackColor), textRect)
-        e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), textRect)
+        Using BackBrush As New SolidBrush(Me.BackColor), ForeBrush As New SolidBrush(Me.ForeColor)
+            e.Graphics.FillRectangle(BackBrush, textRect)
+            e.Graphics.DrawString(Me.Text, Me.Font, ForeBrush, textRect)
+        End Using
     End Sub
 End Class

@@ -63,6 +63,26 @@ Public Class LinkTests
     End Sub
 
     <Fact>
+    Public Sub LostPortIsClosedSoConnectWorksAgain()
+        Using form As Form1 = OpenForm()
+            Using link As New Link()
+                link.StartBoard(1000, "25.5")
+                Connect(form, Link.Port)
+                Assert.Equal("Ready>", Typed(form).Text)
+            End Using
+            Assert.True(WaitFor(Function() Typed(form).Text = "The Port Was Disconnected During A Data Transfer"), Typed(form).Text)
+            For Each timer In {"pollTmr", "temperatureUpdateTmr"}
+                Assert.False(DirectCast(Member(form, timer), Windows.Forms.Timer).Enabled, timer)
+            Next
+            Using link As New Link()
+                link.StartBoard(1000, "25.5")
+                Connect(form, Link.Port)
+                Assert.Equal("Ready>", Typed(form).Text)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ConnectTellsWhyItFailed()
         Using form As Form1 = OpenForm()
             Click(Find(Of Button)(form, "comstartBtn"))
@@ -122,6 +142,9 @@ Public Class LinkTests
             Assert.True(WaitFor(Function() adc.Text = "512"), adc.Text)
             Assert.True(WaitFor(Function() current.Text = "-3.5 °C"), current.Text)
             Assert.True(WaitFor(Function() label.Text = "     Min" AndAlso value.Text = "-3.5 °C", 7000), label.Text & value.Text)
+            ' A reading byte of 187 (the reply's first byte) is read as data.
+            link.Say("adc 187")
+            Assert.True(WaitFor(Function() adc.Text = "187"), adc.Text)
 
             Dim points = Find(Of Chart)(form, "tempChart").Series(1).Points
             Assert.True(WaitFor(Function() points.Last().YValues(0) = -3.5, 2000))

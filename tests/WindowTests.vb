@@ -105,6 +105,17 @@ Public Class WindowTests
                 Assert.Equal(red, canvas.GetPixel(caption.Width + 10, line).ToArgb())
                 Assert.NotEqual(red, canvas.GetPixel(caption.Width \ 2, line).ToArgb())
                 Assert.Equal(0, canvas.GetPixel(0, line - 2).R)
+
+                ' A part uncovered inside the box is repainted with nothing of the border or caption in it.
+                Dim part As New Rectangle(40, 20, 60, 30)
+                g.Clear(Color.Blue)
+                g.SetClip(part)
+                GetType(Control).GetMethod("OnPaint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New PaintEventArgs(g, part)})
+                For x = part.Left To part.Right - 1
+                    For y = part.Top To part.Bottom - 1
+                        Assert.Equal(Color.Blue.ToArgb(), canvas.GetPixel(x, y).ToArgb())
+                    Next
+                Next
             End Using
         End Using
     End Sub

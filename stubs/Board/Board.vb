@@ -1,6 +1,7 @@
 ' Stand-in for the board: a PIC18F45K22 on an EasyPIC v7 behind a USB-UART, a device these machines
 ' lack. It answers Form1 on its end of a null-modem pair as shared/JOBS.md gives the board's side of
-' the link, and prints what it receives. Start: Board.exe <port> <ADC value> <temperature in °C>;
+' the link (but with a temperature below zero in two's complement, as Form1 reads it), and prints
+' what it receives. Start: Board.exe <port> <ADC value> <temperature in °C>;
 ' lines on its standard input change the readings: "adc 512", "temp -3.5".
 Imports System.Globalization
 Imports System.IO.Ports
@@ -46,11 +47,11 @@ Module Board
         Loop
     End Sub
 
-    ''' <summary>The answer to a poll: 187, the ADC value high and low, the temperature's sign and
-    ''' twice its magnitude (the half degree in bit 0).</summary>
+    ''' <summary>The answer to a poll: 187, the ADC value high and low, and the temperature as the
+    ''' board's sensor gives it, in half degrees, two's complement, high then low (-3.5 °C: 255, 249).</summary>
     Private Function Reading() As Byte()
-        Dim value As Double = temperature
-        Return {187, CByte(adc >> 8), CByte(adc And 255), CByte(If(value < 0, 255, 0)), CByte(Math.Abs(value) * 2)}
+        Dim halves As Integer = CInt(temperature * 2)
+        Return {187, CByte(adc >> 8), CByte(adc And 255), CByte((halves >> 8) And 255), CByte(halves And 255)}
     End Function
 
     Private Sub ReadCommands()
