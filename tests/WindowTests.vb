@@ -95,7 +95,7 @@ Public Class WindowTests
         Using box As New myGroupBox With {.Text = "Port", .BorderColor = Color.Red, .BackColor = Color.Black, .ForeColor = Color.White, .Size = New Size(120, 60)}
             Using canvas As New Bitmap(120, 60), g = Graphics.FromImage(canvas)
                 g.Clear(Color.Black)
-                GetType(Control).GetMethod("OnPaint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New PaintEventArgs(g, New Rectangle(0, 0, 120, 60))})
+                Raise(box, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 120, 60)))
                 Dim caption = TextRenderer.MeasureText(box.Text, box.Font)
                 Dim line = caption.Height \ 2
                 Dim red = Color.Red.ToArgb()
@@ -110,7 +110,7 @@ Public Class WindowTests
                 Dim part As New Rectangle(40, 20, 60, 30)
                 g.Clear(Color.Blue)
                 g.SetClip(part)
-                GetType(Control).GetMethod("OnPaint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New PaintEventArgs(g, part)})
+                Raise(box, "OnPaint", New PaintEventArgs(g, part))
                 For x = part.Left To part.Right - 1
                     For y = part.Top To part.Bottom - 1
                         Assert.Equal(Color.Blue.ToArgb(), canvas.GetPixel(x, y).ToArgb())
