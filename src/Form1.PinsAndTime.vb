@@ -18,7 +18,7 @@ Partial Class Form1
 
         Dim elaspedtime As New TimeSpan(0, 0, 0, 0, 0)
         Dim elapsedhrs, elapsedmins, elapsedsecs As String
-        Dim elapsedmsstr As String
+        Dim elapseddays As String
 
         Dim timestr As String = DateTime.Now.ToShortTimeString ' current time
 
@@ -36,9 +36,9 @@ Partial Class Form1
         'days
         If elaspedtime.Days < 10 Then
             ' Days are padded to two digits: 3 becomes "03", and 10 or more is shown as is.
-            elapsedmsstr = "0" & elaspedtime.Days.ToString
+            elapseddays = "0" & elaspedtime.Days.ToString
         Else
-            elapsedmsstr = elaspedtime.Days.ToString
+            elapseddays = elaspedtime.Days.ToString
         End If
 
         'hours
@@ -77,7 +77,7 @@ Partial Class Form1
         ' Once a full day has passed, the label switches to dd:hh:mm and drops seconds: 1 day
         ' 2 h 5 min 9 s shows "01:02:05".
         If elaspedtime.Days > 0 Then
-            elapsetimeLbl.Text = elapsedmsstr & ":" & elapsedhrs & ":" & elapsedmins
+            elapsetimeLbl.Text = elapseddays & ":" & elapsedhrs & ":" & elapsedmins
         Else
             elapsetimeLbl.Text = elapsedhrs & ":" & elapsedmins & ":" & elapsedsecs
         End If

@@ -101,7 +101,7 @@ Partial Public Class Form1
                 ' Sends an empty line and waits for one back. Any exception means the port is
                 ' treated as not responding and is closed again.
                 SerialPort1.WriteLine("")
-                Dim CommCheck As String = SerialPort1.ReadLine
+                SerialPort1.ReadLine()
             End If
         Catch
             'this checks if the connected port is responding as it should. Some ports seem acessible but just will not respond,
@@ -511,7 +511,7 @@ Partial Public Class Form1
     'This sub passes text to be sent to the write sub above
     Private Sub sndTextbox_TextChanged(sender As Object, e As System.EventArgs) Handles sndTextbox.TextChanged
         Dim tempstring As String
-        Dim thread3 As Thread
+        Dim transmitThread As Thread
 
         If autosenddisabled = False Then
 
@@ -522,14 +522,14 @@ Partial Public Class Form1
                 sndtextsize = sndTextbox.Text.Length
                 tempstring = sndTextbox.Text.Substring((sndTextbox.Text.Length - diff)).ToString
                 polltmrEnabled = False
-                thread3 = New Thread(New System.Threading.ParameterizedThreadStart(AddressOf write))
-                thread3.IsBackground = True
+                transmitThread = New Thread(New System.Threading.ParameterizedThreadStart(AddressOf write))
+                transmitThread.IsBackground = True
                 ' Blocks the UI thread until the previous write finishes, so typed characters go
                 ' out in order. txrunning is set here, before the thread runs, so the next key waits.
                 While txrunning = True
                 End While
                 txrunning = True
-                thread3.Start(tempstring)
+                transmitThread.Start(tempstring)
             Else
                 sndtextsize = sndTextbox.Text.Length
                 If sndtextsize < 0 Then
@@ -549,7 +549,6 @@ Partial Public Class Form1
 
     Private Sub avaiblecomportTmt_Tick(sender As Object, e As System.EventArgs) Handles avaiblecomportTmt.Tick
         myPort = IO.Ports.SerialPort.GetPortNames()
-        Dim t As Integer = 0
         ' The list is rebuilt only when the number of ports changes, so a port swapped for another
         ' in the same tick is not seen.
         If portComboBx.Items.Count = myPort.Length Then
@@ -593,15 +592,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub pollTmr_Tick(sender As Object, e As System.EventArgs) Handles pollTmr.Tick
-        Dim tempdata As Single
+        Dim sign As Single
         Dim fraction As Single
         Dim magnitude As Integer
         ' polltmrEnabled lets at most one request be outstanding. It is cleared here and set again
         ' when a full reply arrives, when a text message ends, or when a clear button is pressed.
         If polltmrEnabled = True Then
             polltmrEnabled = False
-            Dim thread2 As New Thread(AddressOf data_request)
-            thread2.IsBackground = True
+            Dim requestThread As New Thread(AddressOf data_request)
+            requestThread.IsBackground = True
 
             ' And binds tighter than Or, so this reads as (on time reached And isontime) Or Not
             ' isontime. When an on time is set but not yet reached, portd is Nothing and the board
@@ -618,7 +617,7 @@ Partial Public Class Form1
             Else
                 portd = Nothing
             End If
-            thread2.Start(187)             'B7 hi speed spi request values. this bit is held high . this number is just for verifying on comport 
+            requestThread.Start(187)       'B7 hi speed spi request values. this bit is held high . this number is just for verifying on comport 
         End If
 
         ' The ADC reading is two bytes, high then low, for example upper 3 and lower 232 give 3 *
@@ -628,13 +627,13 @@ Partial Public Class Form1
         adcValue = adcValue Or loweradc
         adcvalueLbl.Text = adcValue
 
-        ' A non-zero upper byte is read as a negative temperature: tempdata becomes the sign, and
+        ' A non-zero upper byte is read as a negative temperature: sign becomes -1, and
         ' the magnitude is the two's complement of lowertemp, for example 249 becomes 7 (-3.5 °C).
         If uppertemp > 0 Then
-            tempdata = -1.0
+            sign = -1.0
             magnitude = (lowertemp Xor 255) + 1
         Else
-            tempdata = 1.0
+            sign = 1.0
             magnitude = lowertemp
         End If
 
@@ -650,7 +649,7 @@ Partial Public Class Form1
         ' The first eight ticks only count up, so no temperature is shown until several replies
         ' have come in. After that samplewait stays at 8.
         If samplewait = 8 Then
-            tempValue = (Convert.ToString(Convert.ToSingle(magnitude >> 1) + fraction) * tempdata)
+            tempValue = ((magnitude >> 1) + fraction) * sign
             If fraction = 0.5 Then
                 currenttemplbl.Text = tempValue & " °C"
             Else

@@ -161,12 +161,12 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub exitButton_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles exitPicBx.MouseEnter
+    Private Sub exitPicBx_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles exitPicBx.MouseEnter
         exitPicBx.Image = My.Resources.Exit_Lite2
     End Sub
 
 
-    Private Sub exitPicBx_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles exitPicBx.MouseClick
+    Private Sub exitPicBx_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles exitPicBx.MouseClick
         ' While receive or transmit is running the form is not closed here; exitclicked is set and
         ' stopTmr is started, so shutdown is left to that timer.
         If rxrunning Or txrunning Then
